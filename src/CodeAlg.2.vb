@@ -1,0 +1,207 @@
+Imports System.Runtime.InteropServices
+Imports System.ComponentModel
+Imports Microsoft.Win32
+
+Partial Module CodeAlg
+#Region " Классы"
+    Public WithEvents Окно10Окно10 As runF
+    Public WithEvents Окно10Браузер10 As runW
+#End Region
+
+
+    Public Sub Окно10Окно10_DisposedEnd(ByVal sender As Object, ByVal e As System.EventArgs)
+        If peremens.DaOrNet(CType(Окно10Окно10, runF).Props.MainForm) Then
+            ' The flag is set before Application.Exit. Exit raises FormClosing on every open form,
+            ' and the flag lets those forms close instead of cancelling and hiding.
+            proj.isCLOSING = True
+            Application.Exit()
+        End If
+    End Sub
+
+    Public Sub Окно10Окно10_FormClosingNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        ' ForbidClose cancels every close request for this form, whatever MainForm says.
+        If peremens.DaOrNet(CType(Окно10Окно10, runF).Props.ForbidClose) Then
+            e.Cancel = True
+        Else
+            ' Only a form whose MainForm is "Да" (compared without case) ends the application on
+            ' close. Other forms are hidden and stay alive unless proj.isCLOSING is already set.
+            If UCase(CType(Окно10Окно10, runF).Props.MainForm) = UCase(peremens.trans("Да")) Or proj.isCLOSING Then
+                CType(Окно10Окно10, runF).Hide()
+                Application.Exit()
+            Else
+                ' Cancelling and then hiding keeps a secondary form and its state, so it can be
+                ' shown again instead of being rebuilt.
+                e.Cancel = True
+                CType(Окно10Окно10, runF).Hide()
+            End If
+        End If
+    End Sub
+
+    Public Sub Окно10Браузер10_StatusTextChangedNado(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Empty status text is excluded explicitly. Only a well-formed URI replaces lastLink, so
+        ' the last valid link survives later plain-text status messages.
+        If sender.StatusText <> "" AndAlso
+            Uri.IsWellFormedUriString(sender.StatusText, UriKind.RelativeOrAbsolute) Then
+            ' sender is typed Object, so StatusText and lastLink are resolved at run time, and the
+            ' sender must expose both.
+            sender.lastLink = sender.StatusText
+        End If
+    End Sub
+
+    Public Sub Окно10Браузер10_NewWindowNado(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        WebBrowser_NewWindowNado(sender, e)
+    End Sub
+
+    Public Sub Окно10Текст10_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        ' A True result marks the key handled, so the character never reaches the text box. The
+        ' same rule applies to every numeric field below.
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10Тираж0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10Обьем0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10Форма0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10ТекстСТКГ0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10Текст2Наценка0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10ВысотаК0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10ШиринаК0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10ДлинаК0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10ТекстДшара0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10ТекстДК0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10ТекстВК0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10ТекстАСсылка0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10ТекстПолимер0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10Пластик0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+    Public Sub Окно10Контакт0_KeyPressNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        e.Handled = peremens.TextBoxAllow(sender, e)
+    End Sub
+
+
+    Public Sub Окно10Текстовый_документ10_LinkClickedNado(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs) Handles Окно10Текстовый_документ10.LinkClicked
+        ' A clicked link is followed only when the control's InternetLink setting is on. Otherwise
+        ' the click does nothing.
+        If peremens.DaOrNet(Окно10Текстовый_документ10.Props.InternetLink) Then
+            Окно10Текстовый_документ10.Props.GoInternetLink(e.LinkText)
+        End If
+    End Sub
+
+    Public Sub _Полезные_объекты0_Полезные_объекты0_DisposedEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Полезные_объекты0_Полезные_объекты0.Disposed
+        If peremens.DaOrNet(CType(_Полезные_объекты0_Полезные_объекты0, runF).Props.MainForm) Then
+            proj.isCLOSING = True
+            Application.Exit()
+        End If
+    End Sub
+
+    Public Sub _Полезные_объекты0_Полезные_объекты0_FormClosingNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles _Полезные_объекты0_Полезные_объекты0.FormClosing
+        If peremens.DaOrNet(CType(_Полезные_объекты0_Полезные_объекты0, runF).Props.ForbidClose) Then
+            e.Cancel = True
+        Else
+            ' Same rule as the first window: the main form exits, other forms hide unless shutdown
+            ' is already under way.
+            If UCase(CType(_Полезные_объекты0_Полезные_объекты0, runF).Props.MainForm) = UCase(peremens.trans("Да")) Or proj.isCLOSING Then
+                CType(_Полезные_объекты0_Полезные_объекты0, runF).Hide()
+                Application.Exit()
+            Else
+                e.Cancel = True
+                CType(_Полезные_объекты0_Полезные_объекты0, runF).Hide()
+            End If
+        End If
+    End Sub
+
+
+    Public Sub Окно10Окно10_Created(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Event actions run only when RunProj.isINITIALIZATED is not set. This holds for every
+        ' generated handler below.
+        If RunProj.isINITIALIZATED Then Exit Sub
+        ' Every path through the body has to reach Zavershit, which is paired with this
+        ' constructor.
+        Dim ___Peremens = New PropertysSobyt(CType(Окно10Окно10, runF).MyObj, e, Nothing, "Создание")
+
+        '----------------------------------
+        ':::Окно1.Интернет проверка подкл.::
+        If returnBoolean(UCase(GetObjFromUniqName("Окно1.Интернет1").Props.Checkconnect) = UCase("Нет")) Then
+            GetObjFromUniqName("Окно1.Браузер1").Props.Visible = "Нет"
+            GetObjFromUniqName("Окно1.Рисунок2").Props.Visible = "Да"
+        End If
+        '----------------------------------
+        '::_Полезные объекты.Полезные объекты.Файлы и папки:::
+        GetObjFromUniqName("Окно1.ПамятьПкг").Props.Value = GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
+        "\\Рисунки\3", "по умолчанию")
+        ' Each stored value is read from its own file under \\Рисунки. The second argument is
+        ' passed as "по умолчанию" on every call.
+        GetObjFromUniqName("Окно1.ПамятьПЛкг").Props.Value = GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
+        "\\Рисунки\2", "по умолчанию")
+        '----------------------------------
+        '::_Полезные объекты.Полезные объекты.Файлы и папки:::
+        GetObjFromUniqName("Окно1.ПамятьАСКГ").Props.Value = GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
+        "\\Рисунки\1", "по умолчанию")
+        ' The three markup values (АС, ПЛ and П) are all read from the same file \\Рисунки\4, so
+        ' they always start out equal.
+        GetObjFromUniqName("Окно1.ПамятьАСнац").Props.Value = GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
+        "\\Рисунки\4", "по умолчанию")
+        '----------------------------------
+        '::_Полезные объекты.Полезные объекты.Файлы и папки:::
+        GetObjFromUniqName("Окно1.ПамятьПЛнац").Props.Value = GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
+        "\\Рисунки\4", "по умолчанию")
+        GetObjFromUniqName("Окно1.ПамятьПнац").Props.Value = GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
+        "\\Рисунки\4", "по умолчанию")
+        '----------------------------------
+        ___Peremens.Zavershit()
+
+    End Sub
+
+    Public Sub Окно10Браузер10_Statustextchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If RunProj.isINITIALIZATED Then Exit Sub
+        Dim ___Peremens = New PropertysSobyt(CType(Окно10Браузер10, runW).MyObj, e, Nothing, "Статусная строка изменилась")
+
+        '----------------------------------
+        ':::Окно1.Надпись2 изм.текст::
+        GetObjFromUniqName("Окно1.Надпись2").Props.Text = GetObjFromUniqName("Окно1.Браузер1").Props.Statustext
+        '----------------------------------
+        ___Peremens.Zavershit()
+
+    End Sub
+
+    Public Sub Окно10Браузер10_Cangoforwardchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If RunProj.isINITIALIZATED Then Exit Sub
+        Dim ___Peremens = New PropertysSobyt(CType(Окно10Браузер10, runW).MyObj, e, Nothing, "Вперед можно изменилось")
+
+        '----------------------------------
+        ':::Окно1.Браузер1::
+        If returnBoolean(UCase(GetObjFromUniqName("Окно1.Браузер1").Props.Cangoforward) = UCase("Да")) Then
+            GetObjFromUniqName("Окно1.ИнструментВперед").Props.Enabled = "Да"
+        ElseIf returnBoolean(UCase(GetObjFromUniqName("Окно1.Браузер1").Props.Cangoforward) = UCase("Нет")) Then
+            GetObjFromUniqName("Окно1.ИнструментВперед").Props.Enabled = "Нет"
+        End If
+        '----------------------------------
+        ___Peremens.Zavershit()
+
+    End Sub
+End Module
