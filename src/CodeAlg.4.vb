@@ -4,7 +4,6 @@ Imports Microsoft.VisualBasic.DateAndTime, System.Xml, System.Net, System.Math
 
 Partial Module CodeAlg
 
-    Property Окно10РасчетАС0 As runB
     Public Sub Окно10РасчетОбьем0_Click(sender As Object, e As EventArgs)
         ' Every handler does nothing while the project is still initializing, so events raised
         ' during setup change no fields or files.

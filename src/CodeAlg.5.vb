@@ -1,5 +1,18 @@
 Partial Module CodeAlg
     Public WithEvents Окно10РасчетАС0 As runB
+    Public Sub Окно10РасчетАС0_Click(sender As Object, e As EventArgs)
+        If RunProj.isINITIALIZATED Then Return
+        Dim p As New PropertysSobyt(Окно10РасчетАС0.MyObj, e, Nothing, "Клик")
+        ' 1 cm3 is counted as 1 g, so Обьем / 1000 is the piece's weight in kg. Each figure is
+        ' computed from the unrounded one before it; only what is shown is rounded.
+        Dim sebestoimost As Double = ToDouble(RunProj.GetObjFromUniqName("Окно1.Обьем").Props.Text) / 1000 * ToDouble(RunProj.GetObjFromUniqName("Окно1.ТекстСТКГ").Props.Text)
+        Dim cena As Double = sebestoimost * (1 + ToDouble(RunProj.GetObjFromUniqName("Окно1.Текст2Наценка").Props.Text) / 100)
+        RunProj.GetObjFromUniqName("Окно1.Надпись11").Props.Text = Props.Round(sebestoimost)
+        RunProj.GetObjFromUniqName("Окно1.Надпись13").Props.Text = Props.Round(cena)
+        RunProj.GetObjFromUniqName("Окно1.ПамятьСТТираж").Props.Value = Props.Round(cena * ToDouble(RunProj.GetObjFromUniqName("Окно1.Тираж").Props.Text))
+        RunProj.GetObjFromUniqName("Окно1.Надпись14").Props.Text = RunProj.GetObjFromUniqName("Окно1.ПамятьСТТираж").Props.Value
+        p.Zavershit()
+    End Sub
 
     Public WithEvents Окно10КнопкаПЛ0 As runB
     Public Sub Окно10КнопкаПЛ0_Click(sender As Object, e As EventArgs)

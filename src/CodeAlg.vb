@@ -22,6 +22,20 @@ Partial Module CodeAlg
     Public WithEvents Окно10КнопкаОбразцы0 As runB
     Public WithEvents Окно10Кнопка30 As runB
     Public WithEvents Окно10КнопкаРасчФорм0 As runB
+    Public WithEvents Окно10Текст10 As runT
+    Public WithEvents Окно10Кнопка10 As runB
+    Public WithEvents Окно10ИнструментНазад0 As runTsb
+    Public WithEvents Окно10ИнструментВперед0 As runTsb
+    Public WithEvents Окно10ИнструментОбновить0 As runTsb
+    Public WithEvents Окно10ИнструментДомой0 As runTsb
+    Public WithEvents Окно10Тираж0 As runT
+    Public WithEvents Окно10Обьем0 As runT
+    Public WithEvents Окно10Форма0 As runT
+    Public WithEvents Окно10РасчетОбьем0 As runB
+    Public WithEvents Окно10КнопкаАС0 As runB
+    Public WithEvents Окно10КнопкаСохрАС0 As runB
+    Public WithEvents Окно10Полимер0 As runB
+    Public WithEvents Окно10КнопкаПсохранить0 As runB
     ''' <summary>
     ''' Assigning a new object to one of these fields moves its handlers from the old object to the
     ''' new one.
