@@ -27,7 +27,9 @@ Partial Module CodeAlg
             ' close. Other forms are hidden and stay alive unless proj.isCLOSING is already set.
             If UCase(CType(Окно10Окно10, runF).Props.MainForm) = UCase(peremens.trans("Да")) Or proj.isCLOSING Then
                 CType(Окно10Окно10, runF).Hide()
-                Application.Exit()
+                ' Mono's Application.Exit raises FormClosing again with no guard against re-entry,
+                ' so the flag marks the shutdown as begun and Exit is called once.
+                If Not proj.isCLOSING Then proj.isCLOSING = True : Application.Exit()
             Else
                 ' Cancelling and then hiding keeps a secondary form and its state, so it can be
                 ' shown again instead of being rebuilt.
@@ -127,7 +129,9 @@ Partial Module CodeAlg
             ' is already under way.
             If UCase(CType(_Полезные_объекты0_Полезные_объекты0, runF).Props.MainForm) = UCase(peremens.trans("Да")) Or proj.isCLOSING Then
                 CType(_Полезные_объекты0_Полезные_объекты0, runF).Hide()
-                Application.Exit()
+                ' Mono's Application.Exit raises FormClosing again with no guard against re-entry,
+                ' so the flag marks the shutdown as begun and Exit is called once.
+                If Not proj.isCLOSING Then proj.isCLOSING = True : Application.Exit()
             Else
                 e.Cancel = True
                 CType(_Полезные_объекты0_Полезные_объекты0, runF).Hide()
