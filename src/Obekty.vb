@@ -232,7 +232,7 @@ End Class
 Public Class PoleznieProps
     ''' <summary>A path that begins "\\" lies in the program's own folder; "\" separates folders.</summary>
     Private Function PolnyiPut(ByVal put As String) As String
-        If put.StartsWith("\\") Then put = AppDomain.CurrentDomain.BaseDirectory & put.Substring(2)
+        If put.StartsWith("\\") Then put = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, put.Substring(2))
         Return put.Replace("\"c, Path.DirectorySeparatorChar)
     End Function
 
