@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' The jobs, each through the start's own objects: the forms are built as Sub Main builds them,
 ' then clicked and typed in as a user would, without the message loop.
 Public Class Zadachi
