@@ -15,10 +15,7 @@ Public Sub Окно10КнопкаШарРазд0_Click(ByVal sender As System.Ob
 ' the path that creates one.
 If peremens.RunProj.isINITIALIZATED Then Exit Sub
 		Dim mysobytie As New PropertysSobyt(Окно10КнопкаШарРазд0.MyObj, e, Nothing, "Клик")
-		' The backslash is integer division, so both sides are rounded to Long first and the
-		' result is whole. For example, a diameter of 8 gives (8/4)^3 = 8, times 12.56 = 100.48,
-		' which rounds to 100, and 100 \ 3 = 33.
-		peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбШар").Props.Text = Props.Round(CStr(peremens.ToDouble(CStr(peremens.ToDouble(CStr(Math.Pow(peremens.ToDouble(CStr(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстДшара").Props.Text)) / peremens.ToDouble("4"), peremens.ToDouble("3")))) * peremens.ToDouble("12.56"))) \ peremens.ToDouble("3")))
+		peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбШар").Props.Text = Props.Round(CStr(peremens.ToDouble(CStr(peremens.ToDouble(CStr(Math.Pow(peremens.ToDouble(CStr(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстДшара").Props.Text)) / peremens.ToDouble("2"), peremens.ToDouble("3")))) * peremens.ToDouble("12.56"))) / peremens.ToDouble("3")))
 		' Обьем is the field the mould calculation reads, so each volume button copies its result
 		' there.
 		peremens.RunProj.GetObjFromUniqName("Окно1.Обьем").Props.Text = peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбШар").Props.Text
@@ -42,9 +39,7 @@ End Sub
 Sub Окно10КнопкаОбКон0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 If peremens.RunProj.isINITIALIZATED Then Exit Sub
 	Dim mysobytie As New PropertysSobyt(Окно10КнопкаОбКон0.MyObj, e, Nothing, "Клик")
-	' The product is rounded to Long before the integer division by 3, so any fraction of the
-	' volume is dropped.
-	peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбКон").Props.Text = Props.Round(CStr(peremens.ToDouble(CStr(peremens.ToDouble(CStr(Math.Pow(peremens.ToDouble(CStr(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстДК").Props.Text)) / peremens.ToDouble("2"), peremens.ToDouble("2")))) * peremens.ToDouble("3,14") * peremens.ToDouble(CStr(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстВК").Props.Text)))) \ 3))
+	peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбКон").Props.Text = Props.Round(CStr(peremens.ToDouble(CStr(peremens.ToDouble(CStr(Math.Pow(peremens.ToDouble(CStr(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстДК").Props.Text)) / peremens.ToDouble("2"), peremens.ToDouble("2")))) * peremens.ToDouble("3,14") * peremens.ToDouble(CStr(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстВК").Props.Text)))) / 3))
 	peremens.RunProj.GetObjFromUniqName("Окно1.Обьем").Props.Text = peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбКон").Props.Text
 	mysobytie.Zavershit()
 End Sub

@@ -194,18 +194,18 @@ Public Class Zadachi
         Ob("ШиринаК").Text = "4"
         Klik("КнопкаОбКРасч")
         Assert.Equal({"24", "24"}, {Ob("НадписьОбК").Text, Ob("Обьем").Text})
-        Ob("ТекстДшара").Text = "10"
+        Ob("ТекстДшара").Text = "7"
         Klik("КнопкаОбШар")
-        Assert.Equal({"523", "523"}, {Ob("НадписьОбШар").Text, Ob("Обьем").Text})
+        Assert.Equal({"180", "180"}, {Ob("НадписьОбШар").Text, Ob("Обьем").Text})
         Ob("ТекстДшара").Text = "8"
         Klik("КнопкаШарРазд")
-        Assert.Equal({"33", "33"}, {Ob("НадписьОбШар").Text, Ob("Обьем").Text})
+        Assert.Equal({"268", "268"}, {Ob("НадписьОбШар").Text, Ob("Обьем").Text})
         Ob("ТекстДК").Text = "10"
-        Ob("ТекстВК").Text = "3"
+        Ob("ТекстВК").Text = "4"
         Klik("КнопкаОбКон")
-        Assert.Equal({"78", "78"}, {Ob("НадписьОбКон").Text, Ob("Обьем").Text})
+        Assert.Equal({"105", "105"}, {Ob("НадписьОбКон").Text, Ob("Обьем").Text})
         Klik("КнопкаОбЦилиндр")
-        Assert.Equal({"236", "236"}, {Ob("НадписьОбКон").Text, Ob("Обьем").Text})
+        Assert.Equal({"314", "314"}, {Ob("НадписьОбКон").Text, Ob("Обьем").Text})
     End Sub
 
     <Fact>
