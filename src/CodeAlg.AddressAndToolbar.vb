@@ -8,9 +8,9 @@ Public Sub Окно10Браузер10_Cangobackchanged(sender As Object, e As Sy
     Dim events As New PropertysSobyt(Окно10Браузер10.MyObj, e, Nothing,"Назад можно изменилось")
         ' The flag is compared case-insensitively with "Да" and "Нет". Any other value leaves the
         ' Back button's enabled state as it was.
-        If returnBoolean(UCase(RunProj.GetObjFromUniqName("Окно1.Браузер1").Props.Cangoback) = UCase("Да")) Then
+        If UCase(RunProj.GetObjFromUniqName("Окно1.Браузер1").Props.Cangoback) = UCase("Да") Then
             RunProj.GetObjFromUniqName("Окно1.ИнструментНазад").Props.Enabled = "Да"
-        ElseIf returnBoolean(UCase(RunProj.GetObjFromUniqName("Окно1.Браузер1").Props.Cangoback) = UCase("Нет")) Then
+        ElseIf UCase(RunProj.GetObjFromUniqName("Окно1.Браузер1").Props.Cangoback) = UCase("Нет") Then
             RunProj.GetObjFromUniqName("Окно1.ИнструментНазад").Props.Enabled = "Нет"
         End If
     events.Zavershit()
@@ -19,7 +19,7 @@ Public Sub Окно10Текст10_Keydown(sender As Object, e As System.Windows.
     If RunProj.isINITIALIZATED Then Exit Sub
     Dim events As New PropertysSobyt(Окно10Текст10.MyObj, e, Nothing,"Нажатие вниз кнопки")
         ' Enter reuses the button's click handler rather than copying its navigation step.
-        If returnBoolean(UCase(events.ParamyUp(MyZnak & "НАЖАТАЯ КЛАВИША")) = UCase("enter")) Then
+        If UCase(events.ParamyUp(MyZnak & "НАЖАТАЯ КЛАВИША")) = UCase("enter") Then
             Call Окно10Кнопка10_Click(Окно10Кнопка10, Nothing)
         End If
     events.Zavershit()
@@ -86,7 +86,7 @@ Public Sub Окно10Обьем0_Textchanged(sender As Object, e As System.Event
     Dim events As New PropertysSobyt(Окно10Обьем0.MyObj, e, Nothing,"Изменение текста")
         ' Takes the cube root of the entered volume, so "27" gives 3 and "1000" gives 10 before
         ' rounding. A negative number raised to 1/3 gives NaN, not a negative root.
-        RunProj.GetObjFromUniqName("Окно1.ПамятьСм3").Props.Value = Props.Round(CStr(ToDouble(CStr(RunProj.GetObjFromUniqName("Окно1.Обьем").Props.Text)) ^ (1/3)))
+        RunProj.GetObjFromUniqName("Окно1.ПамятьСм3").Props.Value = Props.Round(ToDouble(RunProj.GetObjFromUniqName("Окно1.Обьем").Props.Text) ^ (1/3))
         ' Shows the stored, already rounded value, not the raw cube root.
         RunProj.GetObjFromUniqName("Окно1.Надписьм31").Props.Text = RunProj.GetObjFromUniqName("Окно1.ПамятьСм3").Props.Value & " см3"
     events.Zavershit()

@@ -129,7 +129,7 @@ Partial Module CodeAlg
     Public Sub Окно10КнопкаОбШар0_Click(sender As Object, e As EventArgs)
         If RunProj.isINITIALIZATED Then Return
         Dim p As New PropertysSobyt(Окно10КнопкаОбШар0.MyObj, e, Nothing, "Клик")
-        RunProj.GetObjFromUniqName("Окно1.НадписьОбШар").Props.Text = Props.Round(ToDouble(ToDouble((ToDouble(RunProj.GetObjFromUniqName("Окно1.ТекстДшара").Props.Text) / ToDouble("2")) ^ ToDouble("3")) * ToDouble("12.56")) / ToDouble("3"))
+        RunProj.GetObjFromUniqName("Окно1.НадписьОбШар").Props.Text = Props.Round((ToDouble(RunProj.GetObjFromUniqName("Окно1.ТекстДшара").Props.Text) / 2) ^ 3 * 12.56 / 3)
         ' Box and sphere both write to Обьем, so it holds whichever volume was calculated last.
         RunProj.GetObjFromUniqName("Окно1.Обьем").Props.Text = RunProj.GetObjFromUniqName("Окно1.НадписьОбШар").Props.Text
         p.Zavershit()

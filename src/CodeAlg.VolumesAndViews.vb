@@ -15,7 +15,7 @@ Public Sub Окно10КнопкаШарРазд0_Click(ByVal sender As System.Ob
 ' the path that creates one.
 If peremens.RunProj.isINITIALIZATED Then Exit Sub
 		Dim mysobytie As New PropertysSobyt(Окно10КнопкаШарРазд0.MyObj, e, Nothing, "Клик")
-		peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбШар").Props.Text = Props.Round(CStr(peremens.ToDouble(CStr(peremens.ToDouble(CStr(Math.Pow(peremens.ToDouble(CStr(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстДшара").Props.Text)) / peremens.ToDouble("2"), peremens.ToDouble("3")))) * peremens.ToDouble("12.56"))) / peremens.ToDouble("3")))
+		peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбШар").Props.Text = Props.Round(Math.Pow(peremens.ToDouble(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстДшара").Props.Text) / 2, 3) * 12.56 / 3)
 		' Обьем is the field the mould calculation reads, so each volume button copies its result
 		' there.
 		peremens.RunProj.GetObjFromUniqName("Окно1.Обьем").Props.Text = peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбШар").Props.Text
@@ -39,7 +39,7 @@ End Sub
 Sub Окно10КнопкаОбКон0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 If peremens.RunProj.isINITIALIZATED Then Exit Sub
 	Dim mysobytie As New PropertysSobyt(Окно10КнопкаОбКон0.MyObj, e, Nothing, "Клик")
-	peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбКон").Props.Text = Props.Round(CStr(peremens.ToDouble(CStr(peremens.ToDouble(CStr(Math.Pow(peremens.ToDouble(CStr(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстДК").Props.Text)) / peremens.ToDouble("2"), peremens.ToDouble("2")))) * peremens.ToDouble("3,14") * peremens.ToDouble(CStr(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстВК").Props.Text)))) / 3))
+	peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбКон").Props.Text = Props.Round(Math.Pow(peremens.ToDouble(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстДК").Props.Text) / 2, 2) * 3.14 * peremens.ToDouble(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстВК").Props.Text) / 3)
 	peremens.RunProj.GetObjFromUniqName("Окно1.Обьем").Props.Text = peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбКон").Props.Text
 	mysobytie.Zavershit()
 End Sub
@@ -81,7 +81,7 @@ If peremens.RunProj.isINITIALIZATED Then Exit Sub
 	Dim mysobytie As New PropertysSobyt(Окно10КнопкаОбЦилиндр0.MyObj, e, Nothing, "Клик")
 	' This reuses the cone's inputs ТекстДК and ТекстВК and its result label НадписьОбКон. There
 	' is no division by 3 here.
-	peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбКон").Props.Text = Props.Round(CStr(peremens.ToDouble(CStr(Math.Pow(peremens.ToDouble(CStr(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстДК").Props.Text)) / peremens.ToDouble("2"), peremens.ToDouble("2")))) * peremens.ToDouble("3,14") * peremens.ToDouble(CStr(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстВК").Props.Text))))
+	peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбКон").Props.Text = Props.Round(Math.Pow(peremens.ToDouble(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстДК").Props.Text) / 2, 2) * 3.14 * peremens.ToDouble(peremens.RunProj.GetObjFromUniqName("Окно1.ТекстВК").Props.Text))
 	peremens.RunProj.GetObjFromUniqName("Окно1.Обьем").Props.Text = peremens.RunProj.GetObjFromUniqName("Окно1.НадписьОбКон").Props.Text
 	mysobytie.Zavershit()
 End Sub
@@ -114,7 +114,7 @@ If peremens.RunProj.isINITIALIZATED Then Exit Sub
 	Dim mysobytie As New PropertysSobyt(Окно10КнопкаРасчФорм0.MyObj, e, Nothing, "Клик")
 	' This reads Обьем, so one of the volume buttons must have filled it first. The two factors
 	' multiply to 0.7, so a volume of 100 gives 70 before rounding.
-	peremens.RunProj.GetObjFromUniqName("Окно1.Форма").Props.Text = Props.Round(CStr(peremens.ToDouble(CStr(peremens.RunProj.GetObjFromUniqName("Окно1.Обьем").Props.Text)) * peremens.ToDouble("2.5") * peremens.ToDouble("0.28")))
+	peremens.RunProj.GetObjFromUniqName("Окно1.Форма").Props.Text = Props.Round(peremens.ToDouble(peremens.RunProj.GetObjFromUniqName("Окно1.Обьем").Props.Text) * 2.5 * 0.28)
 	' VB strings have no escape sequences, so the leading "\\" is passed as two literal
 	' backslashes.
 	peremens.RunProj.GetObjFromUniqName("Окно1.Текстовый документ1").Props.Text = peremens.RunProj.GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile("\\Рисунки\Ф", "по умолчанию")

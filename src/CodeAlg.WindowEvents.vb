@@ -10,7 +10,7 @@ Partial Module CodeAlg
 
 
     Public Sub Окно10Окно10_DisposedEnd(ByVal sender As Object, ByVal e As System.EventArgs)
-        If peremens.DaOrNet(CType(Окно10Окно10, runF).Props.MainForm) Then
+        If peremens.DaOrNet(Окно10Окно10.Props.MainForm) Then
             ' The flag is set before Application.Exit. Exit raises FormClosing on every open form,
             ' and the flag lets those forms close instead of cancelling and hiding.
             proj.isCLOSING = True
@@ -20,13 +20,13 @@ Partial Module CodeAlg
 
     Public Sub Окно10Окно10_FormClosingNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
         ' ForbidClose cancels every close request for this form, whatever MainForm says.
-        If peremens.DaOrNet(CType(Окно10Окно10, runF).Props.ForbidClose) Then
+        If peremens.DaOrNet(Окно10Окно10.Props.ForbidClose) Then
             e.Cancel = True
         Else
             ' Only a form whose MainForm is "Да" (compared without case) ends the application on
             ' close. Other forms are hidden and stay alive unless proj.isCLOSING is already set.
-            If UCase(CType(Окно10Окно10, runF).Props.MainForm) = UCase(peremens.trans("Да")) Or proj.isCLOSING Then
-                CType(Окно10Окно10, runF).Hide()
+            If UCase(Окно10Окно10.Props.MainForm) = UCase(peremens.trans("Да")) Or proj.isCLOSING Then
+                Окно10Окно10.Hide()
                 ' Mono's Application.Exit raises FormClosing again with no guard against re-entry,
                 ' so the flag marks the shutdown as begun and Exit is called once.
                 If Not proj.isCLOSING Then proj.isCLOSING = True : Application.Exit()
@@ -34,7 +34,7 @@ Partial Module CodeAlg
                 ' Cancelling and then hiding keeps a secondary form and its state, so it can be
                 ' shown again instead of being rebuilt.
                 e.Cancel = True
-                CType(Окно10Окно10, runF).Hide()
+                Окно10Окно10.Hide()
             End If
         End If
     End Sub
@@ -115,26 +115,26 @@ Partial Module CodeAlg
     End Sub
 
     Public Sub _Полезные_объекты0_Полезные_объекты0_DisposedEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Полезные_объекты0_Полезные_объекты0.Disposed
-        If peremens.DaOrNet(CType(_Полезные_объекты0_Полезные_объекты0, runF).Props.MainForm) Then
+        If peremens.DaOrNet(_Полезные_объекты0_Полезные_объекты0.Props.MainForm) Then
             proj.isCLOSING = True
             Application.Exit()
         End If
     End Sub
 
     Public Sub _Полезные_объекты0_Полезные_объекты0_FormClosingNado(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles _Полезные_объекты0_Полезные_объекты0.FormClosing
-        If peremens.DaOrNet(CType(_Полезные_объекты0_Полезные_объекты0, runF).Props.ForbidClose) Then
+        If peremens.DaOrNet(_Полезные_объекты0_Полезные_объекты0.Props.ForbidClose) Then
             e.Cancel = True
         Else
             ' Same rule as the first window: the main form exits, other forms hide unless shutdown
             ' is already under way.
-            If UCase(CType(_Полезные_объекты0_Полезные_объекты0, runF).Props.MainForm) = UCase(peremens.trans("Да")) Or proj.isCLOSING Then
-                CType(_Полезные_объекты0_Полезные_объекты0, runF).Hide()
+            If UCase(_Полезные_объекты0_Полезные_объекты0.Props.MainForm) = UCase(peremens.trans("Да")) Or proj.isCLOSING Then
+                _Полезные_объекты0_Полезные_объекты0.Hide()
                 ' Mono's Application.Exit raises FormClosing again with no guard against re-entry,
                 ' so the flag marks the shutdown as begun and Exit is called once.
                 If Not proj.isCLOSING Then proj.isCLOSING = True : Application.Exit()
             Else
                 e.Cancel = True
-                CType(_Полезные_объекты0_Полезные_объекты0, runF).Hide()
+                _Полезные_объекты0_Полезные_объекты0.Hide()
             End If
         End If
     End Sub
@@ -146,11 +146,11 @@ Partial Module CodeAlg
         If RunProj.isINITIALIZATED Then Exit Sub
         ' Every path through the body has to reach Zavershit, which is paired with this
         ' constructor.
-        Dim ___Peremens = New PropertysSobyt(CType(Окно10Окно10, runF).MyObj, e, Nothing, "Создание")
+        Dim ___Peremens = New PropertysSobyt(Окно10Окно10.MyObj, e, Nothing, "Создание")
 
         '----------------------------------
         ':::Окно1.Интернет проверка подкл.::
-        If returnBoolean(UCase(GetObjFromUniqName("Окно1.Интернет1").Props.Checkconnect) = UCase("Нет")) Then
+        If UCase(GetObjFromUniqName("Окно1.Интернет1").Props.Checkconnect) = UCase("Нет") Then
             GetObjFromUniqName("Окно1.Браузер1").Props.Visible = "Нет"
             GetObjFromUniqName("Окно1.Рисунок2").Props.Visible = "Да"
         End If
@@ -183,7 +183,7 @@ Partial Module CodeAlg
 
     Public Sub Окно10Браузер10_Statustextchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If RunProj.isINITIALIZATED Then Exit Sub
-        Dim ___Peremens = New PropertysSobyt(CType(Окно10Браузер10, runW).MyObj, e, Nothing, "Статусная строка изменилась")
+        Dim ___Peremens = New PropertysSobyt(Окно10Браузер10.MyObj, e, Nothing, "Статусная строка изменилась")
 
         '----------------------------------
         ':::Окно1.Надпись2 изм.текст::
@@ -195,13 +195,13 @@ Partial Module CodeAlg
 
     Public Sub Окно10Браузер10_Cangoforwardchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If RunProj.isINITIALIZATED Then Exit Sub
-        Dim ___Peremens = New PropertysSobyt(CType(Окно10Браузер10, runW).MyObj, e, Nothing, "Вперед можно изменилось")
+        Dim ___Peremens = New PropertysSobyt(Окно10Браузер10.MyObj, e, Nothing, "Вперед можно изменилось")
 
         '----------------------------------
         ':::Окно1.Браузер1::
-        If returnBoolean(UCase(GetObjFromUniqName("Окно1.Браузер1").Props.Cangoforward) = UCase("Да")) Then
+        If UCase(GetObjFromUniqName("Окно1.Браузер1").Props.Cangoforward) = UCase("Да") Then
             GetObjFromUniqName("Окно1.ИнструментВперед").Props.Enabled = "Да"
-        ElseIf returnBoolean(UCase(GetObjFromUniqName("Окно1.Браузер1").Props.Cangoforward) = UCase("Нет")) Then
+        ElseIf UCase(GetObjFromUniqName("Окно1.Браузер1").Props.Cangoforward) = UCase("Нет") Then
             GetObjFromUniqName("Окно1.ИнструментВперед").Props.Enabled = "Нет"
         End If
         '----------------------------------

@@ -30,10 +30,6 @@ Public Module peremens
         Return trans(If(value, "Да", "Нет"))
     End Function
 
-    Public Function returnBoolean(ByVal value As Object) As Boolean
-        Return CBool(value)
-    End Function
-
     ''' <summary>
     ''' A field's text as a number. Both "3,14" and "12.56" read as decimals, and an empty field or
     ''' text with no number in front reads 0.
