@@ -146,7 +146,7 @@ Partial Module CodeAlg
         If RunProj.isINITIALIZATED Then Exit Sub
         ' Every path through the body has to reach Zavershit, which is paired with this
         ' constructor.
-        Dim ___Peremens = New PropertysSobyt(Окно10Окно10.MyObj, e, Nothing, "Создание")
+        Dim events = New PropertysSobyt(Окно10Окно10.MyObj, e, Nothing, "Создание")
 
         '----------------------------------
         ':::Окно1.Интернет проверка подкл.::
@@ -177,25 +177,25 @@ Partial Module CodeAlg
         GetObjFromUniqName("Окно1.ПамятьПнац").Props.Value = GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
         "\\Рисунки\4", "по умолчанию")
         '----------------------------------
-        ___Peremens.Zavershit()
+        events.Zavershit()
 
     End Sub
 
     Public Sub Окно10Браузер10_Statustextchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If RunProj.isINITIALIZATED Then Exit Sub
-        Dim ___Peremens = New PropertysSobyt(Окно10Браузер10.MyObj, e, Nothing, "Статусная строка изменилась")
+        Dim events = New PropertysSobyt(Окно10Браузер10.MyObj, e, Nothing, "Статусная строка изменилась")
 
         '----------------------------------
         ':::Окно1.Надпись2 изм.текст::
         GetObjFromUniqName("Окно1.Надпись2").Props.Text = GetObjFromUniqName("Окно1.Браузер1").Props.Statustext
         '----------------------------------
-        ___Peremens.Zavershit()
+        events.Zavershit()
 
     End Sub
 
     Public Sub Окно10Браузер10_Cangoforwardchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If RunProj.isINITIALIZATED Then Exit Sub
-        Dim ___Peremens = New PropertysSobyt(Окно10Браузер10.MyObj, e, Nothing, "Вперед можно изменилось")
+        Dim events = New PropertysSobyt(Окно10Браузер10.MyObj, e, Nothing, "Вперед можно изменилось")
 
         '----------------------------------
         ':::Окно1.Браузер1::
@@ -205,7 +205,7 @@ Partial Module CodeAlg
             GetObjFromUniqName("Окно1.ИнструментВперед").Props.Enabled = "Нет"
         End If
         '----------------------------------
-        ___Peremens.Zavershit()
+        events.Zavershit()
 
     End Sub
 End Module
