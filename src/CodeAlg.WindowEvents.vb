@@ -13,7 +13,7 @@ Partial Module CodeAlg
         If peremens.DaOrNet(Окно10Окно10.Props.MainForm) Then
             ' The flag is set before Application.Exit. Exit raises FormClosing on every open form,
             ' and the flag lets those forms close instead of cancelling and hiding.
-            proj.isCLOSING = True
+            RunProj.isCLOSING = True
             Application.Exit()
         End If
     End Sub
@@ -24,12 +24,12 @@ Partial Module CodeAlg
             e.Cancel = True
         Else
             ' Only a form whose MainForm is "Да" (compared without case) ends the application on
-            ' close. Other forms are hidden and stay alive unless proj.isCLOSING is already set.
-            If UCase(Окно10Окно10.Props.MainForm) = UCase(peremens.trans("Да")) Or proj.isCLOSING Then
+            ' close. Other forms are hidden and stay alive unless RunProj.isCLOSING is already set.
+            If UCase(Окно10Окно10.Props.MainForm) = UCase(peremens.trans("Да")) Or RunProj.isCLOSING Then
                 Окно10Окно10.Hide()
                 ' Mono's Application.Exit raises FormClosing again with no guard against re-entry,
                 ' so the flag marks the shutdown as begun and Exit is called once.
-                If Not proj.isCLOSING Then proj.isCLOSING = True : Application.Exit()
+                If Not RunProj.isCLOSING Then RunProj.isCLOSING = True : Application.Exit()
             Else
                 ' Cancelling and then hiding keeps a secondary form and its state, so it can be
                 ' shown again instead of being rebuilt.
@@ -116,7 +116,7 @@ Partial Module CodeAlg
 
     Public Sub _Полезные_объекты0_Полезные_объекты0_DisposedEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Полезные_объекты0_Полезные_объекты0.Disposed
         If peremens.DaOrNet(_Полезные_объекты0_Полезные_объекты0.Props.MainForm) Then
-            proj.isCLOSING = True
+            RunProj.isCLOSING = True
             Application.Exit()
         End If
     End Sub
@@ -127,11 +127,11 @@ Partial Module CodeAlg
         Else
             ' Same rule as the first window: the main form exits, other forms hide unless shutdown
             ' is already under way.
-            If UCase(_Полезные_объекты0_Полезные_объекты0.Props.MainForm) = UCase(peremens.trans("Да")) Or proj.isCLOSING Then
+            If UCase(_Полезные_объекты0_Полезные_объекты0.Props.MainForm) = UCase(peremens.trans("Да")) Or RunProj.isCLOSING Then
                 _Полезные_объекты0_Полезные_объекты0.Hide()
                 ' Mono's Application.Exit raises FormClosing again with no guard against re-entry,
                 ' so the flag marks the shutdown as begun and Exit is called once.
-                If Not proj.isCLOSING Then proj.isCLOSING = True : Application.Exit()
+                If Not RunProj.isCLOSING Then RunProj.isCLOSING = True : Application.Exit()
             Else
                 e.Cancel = True
                 _Полезные_объекты0_Полезные_объекты0.Hide()
@@ -150,31 +150,31 @@ Partial Module CodeAlg
 
         '----------------------------------
         ':::Окно1.Интернет проверка подкл.::
-        If UCase(GetObjFromUniqName("Окно1.Интернет1").Props.Checkconnect) = UCase("Нет") Then
-            GetObjFromUniqName("Окно1.Браузер1").Props.Visible = "Нет"
-            GetObjFromUniqName("Окно1.Рисунок2").Props.Visible = "Да"
+        If UCase(RunProj.GetObjFromUniqName("Окно1.Интернет1").Props.Checkconnect) = UCase("Нет") Then
+            RunProj.GetObjFromUniqName("Окно1.Браузер1").Props.Visible = "Нет"
+            RunProj.GetObjFromUniqName("Окно1.Рисунок2").Props.Visible = "Да"
         End If
         '----------------------------------
         '::_Полезные объекты.Полезные объекты.Файлы и папки:::
-        GetObjFromUniqName("Окно1.ПамятьПкг").Props.Value = GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
+        RunProj.GetObjFromUniqName("Окно1.ПамятьПкг").Props.Value = RunProj.GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
         "\\Рисунки\3", "по умолчанию")
         ' Each stored value is read from its own file under \\Рисунки. The second argument is
         ' passed as "по умолчанию" on every call.
-        GetObjFromUniqName("Окно1.ПамятьПЛкг").Props.Value = GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
+        RunProj.GetObjFromUniqName("Окно1.ПамятьПЛкг").Props.Value = RunProj.GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
         "\\Рисунки\2", "по умолчанию")
         '----------------------------------
         '::_Полезные объекты.Полезные объекты.Файлы и папки:::
-        GetObjFromUniqName("Окно1.ПамятьАСКГ").Props.Value = GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
+        RunProj.GetObjFromUniqName("Окно1.ПамятьАСКГ").Props.Value = RunProj.GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
         "\\Рисунки\1", "по умолчанию")
         ' The three markup values (АС, ПЛ and П) are all read from the same file \\Рисунки\4, so
         ' they always start out equal.
-        GetObjFromUniqName("Окно1.ПамятьАСнац").Props.Value = GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
+        RunProj.GetObjFromUniqName("Окно1.ПамятьАСнац").Props.Value = RunProj.GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
         "\\Рисунки\4", "по умолчанию")
         '----------------------------------
         '::_Полезные объекты.Полезные объекты.Файлы и папки:::
-        GetObjFromUniqName("Окно1.ПамятьПЛнац").Props.Value = GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
+        RunProj.GetObjFromUniqName("Окно1.ПамятьПЛнац").Props.Value = RunProj.GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
         "\\Рисунки\4", "по умолчанию")
-        GetObjFromUniqName("Окно1.ПамятьПнац").Props.Value = GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
+        RunProj.GetObjFromUniqName("Окно1.ПамятьПнац").Props.Value = RunProj.GetObjFromUniqName("_Полезные объекты._Файлы и папки").Props.Openfile( _
         "\\Рисунки\4", "по умолчанию")
         '----------------------------------
         events.Zavershit()
@@ -187,7 +187,7 @@ Partial Module CodeAlg
 
         '----------------------------------
         ':::Окно1.Надпись2 изм.текст::
-        GetObjFromUniqName("Окно1.Надпись2").Props.Text = GetObjFromUniqName("Окно1.Браузер1").Props.Statustext
+        RunProj.GetObjFromUniqName("Окно1.Надпись2").Props.Text = RunProj.GetObjFromUniqName("Окно1.Браузер1").Props.Statustext
         '----------------------------------
         events.Zavershit()
 
@@ -199,10 +199,10 @@ Partial Module CodeAlg
 
         '----------------------------------
         ':::Окно1.Браузер1::
-        If UCase(GetObjFromUniqName("Окно1.Браузер1").Props.Cangoforward) = UCase("Да") Then
-            GetObjFromUniqName("Окно1.ИнструментВперед").Props.Enabled = "Да"
-        ElseIf UCase(GetObjFromUniqName("Окно1.Браузер1").Props.Cangoforward) = UCase("Нет") Then
-            GetObjFromUniqName("Окно1.ИнструментВперед").Props.Enabled = "Нет"
+        If UCase(RunProj.GetObjFromUniqName("Окно1.Браузер1").Props.Cangoforward) = UCase("Да") Then
+            RunProj.GetObjFromUniqName("Окно1.ИнструментВперед").Props.Enabled = "Да"
+        ElseIf UCase(RunProj.GetObjFromUniqName("Окно1.Браузер1").Props.Cangoforward) = UCase("Нет") Then
+            RunProj.GetObjFromUniqName("Окно1.ИнструментВперед").Props.Enabled = "Нет"
         End If
         '----------------------------------
         events.Zavershit()

@@ -7,14 +7,8 @@ Public Module peremens
     Public Const MyZnak As String = "@"
 
     Public RunProj As New Proekt
-    ''' <summary>The same project as RunProj, under the name that the closing handlers use.</summary>
-    Public proj As Proekt = RunProj
     ''' <summary>The events being handled now, the innermost last.</summary>
     Public OtkrytyeSobytiya As New Stack(Of PropertysSobyt)
-
-    Public Function GetObjFromUniqName(ByVal UniqName As String) As Object
-        Return RunProj.GetObjFromUniqName(UniqName)
-    End Function
 
     ''' <summary>The word in the program's language; the program has only one.</summary>
     Public Function trans(ByVal slovo As String) As String

@@ -309,8 +309,8 @@ Public Class Zadachi
         Assert.False(pomoshchnik.IsDisposed)
         okno.Props.ForbidClose = "Нет"
         okno.Close()
-        Assert.True(proj.isCLOSING)
+        Assert.True(RunProj.isCLOSING)
         Assert.True(okno.IsDisposed)
-        proj.isCLOSING = False
+        RunProj.isCLOSING = False
     End Sub
 End Class
