@@ -7,8 +7,6 @@ Public Module peremens
     Public Const MyZnak As String = "@"
 
     Public RunProj As New Proekt
-    ''' <summary>The events being handled now, the innermost last.</summary>
-    Public OtkrytyeSobytiya As New Stack(Of PropertysSobyt)
 
     ''' <summary>The word in the program's language; the program has only one.</summary>
     Public Function trans(ByVal slovo As String) As String
@@ -61,24 +59,19 @@ Public Class Proekt
 End Class
 
 ''' <summary>
-''' The event being handled, opened by the handler and closed by Zavershit, with the parameters
-''' that the runtime gives it.
+''' The event being handled, with the parameters that the runtime gives it. Each handler creates
+''' one and ends it with Zavershit.
 ''' </summary>
 Public Class PropertysSobyt
-    Public Obj As Object
-    Public Imya As String
     Private Paramy As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
 
     ''' <param name="dopParamy">Extra parameters; no handler passes any.</param>
     Public Sub New(ByVal obj As Object, ByVal e As EventArgs, ByVal dopParamy As Object, ByVal imyaSobytiya As String)
-        Me.Obj = obj
-        Imya = imyaSobytiya
         If TypeOf e Is KeyEventArgs Then
             ' Enter and Return are one key, which .NET may name "Return".
             Dim klavisha As Keys = CType(e, KeyEventArgs).KeyCode
             Paramy(MyZnak & "НАЖАТАЯ КЛАВИША") = If(klavisha = Keys.Enter, "Enter", klavisha.ToString())
         End If
-        OtkrytyeSobytiya.Push(Me)
     End Sub
 
     ''' <summary>The event's parameter of that name, in any case; Nothing when it has none.</summary>
@@ -88,7 +81,7 @@ Public Class PropertysSobyt
         Return value
     End Function
 
+    ''' <summary>Ends the event; it holds nothing open that has to be released.</summary>
     Public Sub Zavershit()
-        OtkrytyeSobytiya.Pop()
     End Sub
 End Class
